@@ -4,4 +4,8 @@ Public NotInheritable Class StringTable
 
     Private Sub New()
     End Sub
+
+    Public Shared Function Lookup(id As Integer) As String
+        Return StringDecoder.fh(id)
+    End Function
 End Class

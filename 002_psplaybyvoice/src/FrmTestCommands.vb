@@ -190,6 +190,7 @@ Public Class FrmTestCommands
             Else
                 Me.LblText.Text = "Reconocimiento No Válido"
             End If
+            If Me.chkShowTest.Checked Then My.Forms.FrmSpeechWin.ShowStatusText(cCommand)
 
             ' The comparison ignores case and uses the invariant culture, so it does not depend on
             ' the UI culture set in Load.
@@ -410,9 +411,9 @@ Public Class FrmTestCommands
         Catch ex As Exception
             ' Any failure while loading grammars or opening the audio input is shown in the shared
             ' message dialog, and the test stays without recognition.
-            MyServices.Forms.FrmMessage.Rl.Text = "Ocurrió un error:" & ex.Message.ToString
-            MyServices.Forms.FrmMessage.pb0.Image = System.Drawing.SystemIcons.Exclamation.ToBitmap()
-            MyServices.Forms.FrmMessage.ShowDialog()
+            My.Forms.MessageForm.Label1.Text = "Ocurrió un error:" & ex.Message.ToString
+            My.Forms.MessageForm.PictureBox1.Image = System.Drawing.SystemIcons.Exclamation.ToBitmap()
+            My.Forms.MessageForm.ShowDialog()
         End Try
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
@@ -422,13 +423,13 @@ Public Class FrmTestCommands
         Dim setS As Boolean = Me.chkShowTest.Checked
         If Not setS Then
             ' Unchecking closes the shared speech window. The choice is saved on every change.
-            MyServices.Forms.FrmSpeechWin.Close()
+            My.Forms.FrmSpeechWin.Close()
             SettingsAccess.GetSettings().ShowSpeechWin = False
         Else
-            If MyServices.Forms.FrmSpeechWin.Visible Then
-                MyServices.Forms.FrmSpeechWin.BringToFront()
+            If My.Forms.FrmSpeechWin.Visible Then
+                My.Forms.FrmSpeechWin.BringToFront()
             Else
-                MyServices.Forms.FrmSpeechWin.Show()
+                My.Forms.FrmSpeechWin.Show()
             End If
             SettingsAccess.GetSettings().ShowSpeechWin = True
         End If

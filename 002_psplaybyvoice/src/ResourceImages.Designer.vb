@@ -153,6 +153,12 @@ Friend Module ResourceImages
         Return CType(obj, System.Drawing.Bitmap)
     End Function
 
+    Friend ReadOnly Property Tx247() As String
+        Get
+            Return GetResourceManager().GetString("Tx247", resourceCulture)
+        End Get
+    End Property
+
     Friend Function GetTextResource01() As String
         Return GetResourceManager().GetString(StringDecoder.fh(1865494789), resourceCulture)
     End Function

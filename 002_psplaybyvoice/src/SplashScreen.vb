@@ -14,6 +14,8 @@ Public Class SplashScreen
     ''' pumped.
     ''' </summary>
     Private DoneWithLookUp As Boolean
+    Private Declare Function InternetGetConnectedState Lib "wininet.dll" (ByRef lpdwFlags As Integer, ByVal dwReserved As Integer) As Boolean
+    Private Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpAppName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
 #End Region
 
     Private Sub SplashScreen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -43,7 +45,7 @@ Public Class SplashScreen
             Me.Show()
             Me.Refresh()
         Else
-            LicenseState.PromptError("Version is not the latest version. Application will not continue.")
+            LicenseState.Prompt("Version is not the latest version. Application will not continue.")
             Exit Sub
         End If
         If (My.Settings.MyPassword = String.Empty) Then
@@ -74,7 +76,7 @@ Public Class SplashScreen
                     ' Dispose does not stop a DoWork that is still running, and it may still write
                     ' _startTime afterwards.
                     BackgroundWorker1.Dispose()
-                    LicenseState.PromptFatal("Application was unable to determine the date. The application requires internet for this.")
+                    LicenseState.Popup("Application was unable to determine the date. The application requires internet for this.")
                     DialogResult = Windows.Forms.DialogResult.Cancel
                     Me.Close()
                     Exit Sub
@@ -83,7 +85,7 @@ Public Class SplashScreen
             ' New Date is DateTime.MinValue, which is treated as no date obtained. This also
             ' covers an exception in DoWork, since completion is still raised.
             If DateTime.Compare(LicenseState._startTime, New Date) = 0 Then
-                LicenseState.PromptFatal("Application was unable to determine the date. The application requires internet for this.")
+                LicenseState.Popup("Application was unable to determine the date. The application requires internet for this.")
                 DialogResult = Windows.Forms.DialogResult.Cancel
                 Me.Close()
                 Exit Sub
@@ -161,7 +163,7 @@ Public Class SplashScreen
         If (My.Settings.Username <> String.Empty) Then
             ' Needs at least 12 characters from GetEncryption. The five listed symbols are swapped
             ' for letters or digits.
-            My.Settings.MyCode = UCase(CryptoKeys.GetEncryption(My.Settings.Username)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "0"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c)
+            My.Settings.MyCode = UCase(CryptoKeys.Encrypter(My.Settings.Username)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "0"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c)
             My.Settings.Save()
         End If
         If (My.Settings.Username = String.Empty) Then
@@ -185,7 +187,7 @@ Public Class SplashScreen
                 End If
             Else
                 Me.Close()
-                Login.Close()
+                FrmMain.Close()
                 Exit Sub
             End If
         Else

@@ -1,7 +1,7 @@
 Public Class frmRegister
     Private Sub frmRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If SharedState._lastUpdate = Nothing Then
-            LicenseState.Popup("Error 102. See your system administrator for help") : SpeechDialog.Close()
+            LicenseState.Popup("Error 102. See your system administrator for help") : FrmMain.Close()
             Exit Sub
         End If
         Me.Icon = ResourceImages.GetIconResource03()
@@ -10,7 +10,7 @@ Public Class frmRegister
         SettingsAccess.GetSettings().MyCode = UCase(CryptoKeys.Encrypter(SettingsAccess.GetSettings().Username)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "0"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c)
         SettingsAccess.GetSettings().Save()
         TxtCode.Text = SettingsAccess.GetSettings().MyCode
-        If LicenseState._startTime = Nothing Then LicenseState.Popup("Error 104. See your system administrator for help") : SpeechDialog.Close() : Exit Sub
+        If LicenseState._startTime = Nothing Then LicenseState.Popup("Error 104. See your system administrator for help") : FrmMain.Close() : Exit Sub
         If SettingsAccess.GetSettings().MyPassword <> String.Empty AndAlso CryptoKeys.IsRegistered("r2Qm5XYpVGw=") Then
             LblDays.Text = String.Empty : Label5.Text = String.Empty : Label4.Text = ResourceImages.GetTextResource02() : Label4.BackColor = Color.Teal : BtnTry.Visible = False
             TxtPassword.Text = SettingsAccess.GetSettings().MyPassword : BtnCancel.Text = "Exit Register" : BtnCancel.Select() : Exit Sub
@@ -28,13 +28,13 @@ Public Class frmRegister
         If TxtPassword.Text = String.Empty Then TxtPassword.Select() : Exit Sub 'ERROR: If code left empty
         If TxtPassword.Text.Trim.Length <> 12 Then
             TxtPassword.Text = TxtPassword.Text.Trim : BtnConfirm.Enabled = False
-            Feedback.PictureBox1.Image = SystemIcons.Error.ToBitmap : Feedback.TextBox1.Text = ResourceStrings.GetStringResource31()
-            Feedback.ShowDialog() : TxtPassword.Select() : Exit Sub
+            MessageForm.PictureBox1.Image = SystemIcons.Error.ToBitmap : MessageForm.Label1.Text = ResourceStrings.GetStringResource31()
+            MessageForm.ShowDialog() : TxtPassword.Select() : Exit Sub
         End If
-        Dim tester As String = UCase(LicenseState.Decrypter(SettingsAccess.GetSettings().MyCode)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "K"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c).Replace("0"c, "O"c)
+        Dim tester As String = UCase(CryptoKeys.Encrypter(SettingsAccess.GetSettings().MyCode)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "K"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c).Replace("0"c, "O"c)
         If tester <> UCase(TxtPassword.Text) Then 'ERROR: If registration code is wrong
-            Feedback.PictureBox1.Image = SystemIcons.Error.ToBitmap : Feedback.TextBox1.Text = ResourceStrings.GetStringResource30()
-            Feedback.ShowDialog() : BtnConfirm.Enabled = False : TxtPassword.Select() : Exit Sub
+            MessageForm.PictureBox1.Image = SystemIcons.Error.ToBitmap : MessageForm.Label1.Text = ResourceStrings.GetStringResource30()
+            MessageForm.ShowDialog() : BtnConfirm.Enabled = False : TxtPassword.Select() : Exit Sub
         End If
         CryptoKeys.ResetKeys() : SettingsAccess.GetSettings().MyPassword = TxtPassword.Text : SettingsAccess.GetSettings().Save()
         Me.DialogResult = DialogResult.OK : Me.Close() 'State me registered
@@ -48,7 +48,7 @@ Public Class frmRegister
     End Sub
     Private Sub BtnTry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnTry.Click
         If LicenseState.InputMenus() Then Me.Close() : Exit Sub
-        Me.Close() : SpeechDialog.Close() : TxtPassword.Select()
+        Me.Close() : FrmMain.Close() : TxtPassword.Select()
     End Sub
     Private Sub Panel1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
         ControlPaint.DrawBorder(e.Graphics, New Drawing.Rectangle(0, 0, Panel1.Width, Panel1.Height), Color.DarkGray, ButtonBorderStyle.Solid)

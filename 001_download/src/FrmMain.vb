@@ -69,6 +69,7 @@ Public Class FrmMain
         Dim hwnd As IntPtr = NativeMethods.FindWindow(Nothing, StringTable.Lookup(203854359))
         Dim rect As NativeMethods.RECT = Nothing
         If hwnd <> IntPtr.Zero AndAlso NativeMethods.GetWindowRect(hwnd, rect) Then
+            Me.StartPosition = FormStartPosition.Manual
             Me.Left = rect.Left
             Me.Top = rect.Top
         End If

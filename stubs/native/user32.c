@@ -46,9 +46,9 @@ int GetWindowRect(void *hwnd, RECT *rect)
     int x, y;
     if (!d || !hwnd || !XGetWindowAttributes(d, (Window)(uintptr_t)hwnd, &a)) return 0;
     XTranslateCoordinates(d, (Window)(uintptr_t)hwnd, a.root, 0, 0, &x, &y, &child);
-    rect->left = x;
-    rect->top = y;
-    rect->right = x + a.width;
-    rect->bottom = y + a.height;
+    rect->left = x - a.border_width;
+    rect->top = y - a.border_width;
+    rect->right = x + a.width + a.border_width;
+    rect->bottom = y + a.height + a.border_width;
     return 1;
 }

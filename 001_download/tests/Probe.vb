@@ -12,6 +12,8 @@ Public Class Probe
 
     Private programEnded As Boolean
     Private programFailure As String
+    Private ReadOnly heardLines As New Concurrent.BlockingCollection(Of String)
+    Private ReadOnly spokenText As New IO.StringWriter()
 
     Public Shared Function Start(exe As String) As Probe
         Dim dir As String = IO.Path.GetDirectoryName(New Uri(GetType(Probe).Assembly.CodeBase).LocalPath)
@@ -26,6 +28,10 @@ Public Class Probe
     End Function
 
     Public Sub Launch(path As String)
+        ' The program's standard input and output are this probe's: Say writes a line to it,
+        ' Spoken reads what it wrote.
+        Console.SetIn(New LineFeed(heardLines))
+        Console.SetOut(IO.TextWriter.Synchronized(spokenText))
         Dim runner As New Thread(Sub()
                                      Try
                                          AppDomain.CurrentDomain.ExecuteAssembly(path)
@@ -44,9 +50,10 @@ Public Class Probe
         Return Poll(Function() programEnded, seconds)
     End Function
 
+    ''' <summary>What the program threw, else the forms it has open, for a failing test's message.</summary>
     Public ReadOnly Property Failure As String
         Get
-            Return programFailure
+            Return If(programFailure, String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.GetType().Name & If(f.Visible, "", " (hidden)"))))
         End Get
     End Property
 
@@ -81,6 +88,23 @@ Public Class Probe
                                      target.GetType().GetMethods(All).First(Function(m) m.Name = method AndAlso m.GetParameters().Length = values.Length).Invoke(target, values)
                                  End Sub))
     End Sub
+
+    Public Sub Say(line As String)
+        heardLines.Add(line)
+    End Sub
+
+    Public Function Spoken() As String
+        Return spokenText.ToString()
+    End Function
+
+    ''' <summary>The value of a path that starts at a shared member of the type.</summary>
+    Public Function StaticValue(typeName As String, path As String) As String
+        Dim parts As String() = path.Split({"."c}, 2)
+        Dim t As Type = Type.GetType(typeName, True)
+        Dim p As PropertyInfo = t.GetProperty(parts(0), BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic)
+        Dim root As Object = If(p IsNot Nothing, p.GetValue(Nothing), t.GetField(parts(0), BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing))
+        Return Convert.ToString(If(parts.Length > 1, Eval(root, parts(1)), root), Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Public Sub Click(typeName As String, path As String)
         Me.Call(typeName, path, "OnClick", EventArgs.Empty)
@@ -145,6 +169,19 @@ Public Class Probe
         Next
         Return target
     End Function
+
+    Private Class LineFeed
+        Inherits IO.TextReader
+        Private ReadOnly lines As Concurrent.BlockingCollection(Of String)
+
+        Public Sub New(lines As Concurrent.BlockingCollection(Of String))
+            Me.lines = lines
+        End Sub
+
+        Public Overrides Function ReadLine() As String
+            Return lines.Take()
+        End Function
+    End Class
 
     Private Shared Function Poll(condition As Func(Of Boolean), seconds As Integer) As Boolean
         Dim until As Date = Now.AddSeconds(seconds)

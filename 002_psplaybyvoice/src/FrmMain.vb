@@ -12,7 +12,7 @@ Public Class FrmMain
         For IND As Integer = 0 To 7
             commandTable.Columns.Add()
         Next
-        For Each line As String In IO.File.ReadAllLines(IO.Path.Combine(Application.StartupPath, "Commands.txt"))
+        For Each line As String In IO.File.ReadAllLines(IO.Path.Combine(My.Application.Info.DirectoryPath, "Commands.txt"))
             Dim r As DataRow = commandTable.Rows.Add(line.Split(ControlChars.Tab))
             SharedState._numbers.Add(CInt(r.Item(0)))
             SharedState._names.Add(r.Item(7).ToString)

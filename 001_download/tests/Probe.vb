@@ -142,8 +142,10 @@ Public Class Probe
 
     Private Const All As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
+    ''' <summary>The last open form of the type that is visible and whose Load is over (Shown raised).</summary>
     Private Shared Function FindForm(typeName As String) As Form
-        Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible)
+        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", All)
+        Return Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName AndAlso f.Visible AndAlso (shown Is Nothing OrElse CBool(shown.GetValue(f))))
     End Function
 
     Private Shared Function OnForm(typeName As String, work As Func(Of Form, Object)) As Object

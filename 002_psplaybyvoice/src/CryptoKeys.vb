@@ -24,12 +24,18 @@ Module CryptoKeys
     End Sub
 
     ''' <summary>
+    ''' The registration code that belongs to a My Code, as frmRegister's Confirm checks it.
+    ''' </summary>
+    Public Function RegistrationCode(ByVal myCode As String) As String
+        Return UCase(Encrypter(myCode)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "K"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c).Replace("0"c, "O"c)
+    End Function
+
+    ''' <summary>
     ''' True when the saved password is the code that frmRegister's Confirm expects for the saved
     ''' My Code; then the commands are enabled.
     ''' </summary>
     Public Function IsRegistered(ByVal marker As String) As Boolean
-        Dim expected As String = UCase(Encrypter(SettingsAccess.GetSettings().MyCode)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "K"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c).Replace("0"c, "O"c)
-        Dim ok As Boolean = (expected = UCase(SettingsAccess.GetSettings().MyPassword))
+        Dim ok As Boolean = (RegistrationCode(SettingsAccess.GetSettings().MyCode) = UCase(SettingsAccess.GetSettings().MyPassword))
         If ok Then LicenseState._isRegistered = True : LicenseState._isChecked = True
         Return ok
     End Function

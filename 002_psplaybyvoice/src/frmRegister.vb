@@ -31,7 +31,7 @@ Public Class frmRegister
             MessageForm.PictureBox1.Image = SystemIcons.Error.ToBitmap : MessageForm.Label1.Text = ResourceStrings.GetStringResource31()
             MessageForm.ShowDialog() : TxtPassword.Select() : Exit Sub
         End If
-        Dim tester As String = UCase(CryptoKeys.Encrypter(SettingsAccess.GetSettings().MyCode)).Substring(0, 12).Replace("="c, "A"c).Replace("/"c, "K"c).Replace("*"c, "C"c).Replace("+"c, "6"c).Replace("-"c, "K"c).Replace("0"c, "O"c)
+        Dim tester As String = CryptoKeys.RegistrationCode(SettingsAccess.GetSettings().MyCode)
         If tester <> UCase(TxtPassword.Text) Then 'ERROR: If registration code is wrong
             MessageForm.PictureBox1.Image = SystemIcons.Error.ToBitmap : MessageForm.Label1.Text = ResourceStrings.GetStringResource30()
             MessageForm.ShowDialog() : BtnConfirm.Enabled = False : TxtPassword.Select() : Exit Sub

@@ -185,7 +185,7 @@ Public Class Probe
         End Function
     End Class
 
-    Private Shared Function Poll(condition As Func(Of Boolean), seconds As Integer) As Boolean
+    Public Shared Function Poll(condition As Func(Of Boolean), Optional seconds As Integer = 10) As Boolean
         Dim until As Date = Now.AddSeconds(seconds)
         Do
             Try

@@ -62,7 +62,7 @@ Public Class DialogTests
         ' The speaker picture says the selected command; the voice stand-in writes it out.
         app.SetValue("FrmTestCommands", "DGV", "CurrentCell", "@DGV.Rows.Item(3).Cells.Item(2)")
         app.Click("FrmTestCommands", "PictureBox0")
-        Assert.True(Poll(Function() app.Spoken().Contains("apostar")))
+        Assert.True(Probe.Poll(Function() app.Spoken().Contains("apostar")))
     End Sub
 
     <Fact>
@@ -92,7 +92,7 @@ Public Class DialogTests
 
         ' Dragging the label moves the window.
         Dim x As Integer = CInt(app.Value("FrmSpeechWin", "Left")), y As Integer = CInt(app.Value("FrmSpeechWin", "Top"))
-        Mouse("mousemove " & (x + 60) & " " & (y + 12) & " mousedown 1 mousemove " & (x + 90) & " " & (y + 32) & " mouseup 1")
+        XdoTool("mousemove " & (x + 60) & " " & (y + 12) & " mousedown 1 mousemove " & (x + 90) & " " & (y + 32) & " mouseup 1")
         Assert.True(app.WaitValue("FrmSpeechWin", "Left", (x + 30).ToString()))
         Assert.Equal((y + 20).ToString(), app.Value("FrmSpeechWin", "Top"))
 
@@ -119,16 +119,4 @@ Public Class DialogTests
         Assert.True(app.WaitValue("FrmTestCommands", "LblText.Text", answer), app.Value("FrmTestCommands", "LblText.Text"))
         Assert.Equal(correct, app.Value("FrmTestCommands", "lblB1Num.Text").Replace("-", "0"))
     End Sub
-
-    Private Shared Sub Mouse(commands As String)
-        Process.Start(New ProcessStartInfo("xdotool", commands) With {.UseShellExecute = False}).WaitForExit()
-    End Sub
-
-    Private Shared Function Poll(condition As Func(Of Boolean)) As Boolean
-        For attempt As Integer = 1 To 100
-            If condition() Then Return True
-            Threading.Thread.Sleep(100)
-        Next
-        Return False
-    End Function
 End Class

@@ -152,7 +152,7 @@ Public MustInherit Class ProgramTest
         End Using
     End Function
 
-    Private Shared Function XdoTool(args As String) As String
+    Protected Shared Function XdoTool(args As String) As String
         Dim start As New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         Using tool As Process = Process.Start(start)
             Dim output As String = tool.StandardOutput.ReadToEnd()

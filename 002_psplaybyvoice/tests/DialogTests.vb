@@ -3,15 +3,16 @@ Public Class DialogTests
     Inherits ProgramTest
 
     <Theory>
-    <InlineData("ABCDE FGHI  ")>
-    <InlineData("ABCDEFGHIJKL")>
-    Public Sub Registration_ShortOrWrongCode_ShowsTheErrorAndDisablesConfirm(code As String)
+    <InlineData("ABCDE FGHI  ", "1865494690")>
+    <InlineData("ABCDEFGHIJKL", "1865494710")>
+    Public Sub Registration_ShortOrWrongCode_ShowsTheErrorAndDisablesConfirm(code As String, message As String)
         StartToRegistration()
         app.SetValue("frmRegister", "TxtPassword", "Text", code)
         Assert.Equal("True", app.Value("frmRegister", "BtnConfirm.Enabled"))
         app.Click("frmRegister", "BtnConfirm")
         Assert.True(app.WaitForm("MessageForm"))
         Assert.NotEqual(String.Empty, app.Value("MessageForm", "PictureBox1.Image"))
+        Assert.Equal(message, app.Value("MessageForm", "Label1.Text"))
         app.Click("MessageForm", "BtnOK")
         Assert.True(app.WaitValue("frmRegister", "BtnConfirm.Enabled", "False"))
         Assert.Equal(String.Empty, Setting("MyPassword"))

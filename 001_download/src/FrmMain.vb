@@ -153,22 +153,23 @@ Public Class FrmMain
 
     Public Sub ChangeTexts(ByVal length As Long, ByVal position As Integer, ByVal percent As Integer)
         If Me.isRuntimeDownload Then
-            Me.LblSize1.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & Me.ProgressBar1.Value & StringTable.Lookup(203853892)
+            Me.LblSize1.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & percent & StringTable.Lookup(203853892)
             Me.ProgressBar1.Value = percent
             Return
         End If
         If Me.isRecDownload Then
-            Me.lblSize2.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & Me.ProgressBar2.Value & StringTable.Lookup(203853892)
+            Me.lblSize2.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & percent & StringTable.Lookup(203853892)
             Me.ProgressBar2.Value = percent
             Return
         End If
         If Me.isSyntDownload Then
-            Me.lblSize3.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & Me.ProgressBar3.Value & StringTable.Lookup(203853892)
+            Me.lblSize3.Text = StringTable.Lookup(203854767) & Math.Round((position / 1024), 2) & StringTable.Lookup(203854781) & Math.Round((length / 1024), 2) & StringTable.Lookup(203853903) & percent & StringTable.Lookup(203853892)
             Me.ProgressBar3.Value = percent
         End If
     End Sub
 
     Private Sub btnDownload_Click(sender As Object, e As EventArgs) Handles btnDownload.Click
+        If Me.BackgroundWorker1.IsBusy Then Return
         Me.btnDownload.Enabled = False
         Me.btnCancel.Enabled = True
         Me.isRuntimeDownload = True
@@ -180,6 +181,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub btnDownload2_Click(sender As Object, e As EventArgs) Handles btnDownload2.Click
+        If Me.BackgroundWorker1.IsBusy Then Return
         Me.btnDownload2.Enabled = False
         Me.btnCancel2.Enabled = True
         Me.isRuntimeDownload = False
@@ -197,6 +199,7 @@ Public Class FrmMain
     End Sub
 
     Private Sub btnDownload3_Click(sender As Object, e As EventArgs) Handles btnDownload3.Click
+        If Me.BackgroundWorker1.IsBusy Then Return
         Me.btnDownload3.Enabled = False
         Me.btnCancel3.Enabled = True
         Me.isRuntimeDownload = False
@@ -229,38 +232,49 @@ Public Class FrmMain
         Dim delg As New ChangeTextsCallback(AddressOf ChangeTexts)
         Me.Invoke(delg, length, 0, 0)
 
-        Using destination As New IO.FileStream(Me.downloadFile, IO.FileMode.Create)
-            Dim bytesDownloaded As Integer = Nothing
-            Dim sw As New Stopwatch
-            Dim KBsPerSecond As Double = -1
-            Dim sample As Integer = 0
+        Try
+            Using destination As New IO.FileStream(Me.downloadFile, IO.FileMode.Create)
+                Dim bytesDownloaded As Integer = Nothing
+                Dim sw As New Stopwatch
+                Dim KBsPerSecond As Double = -1
+                Dim sample As Integer = 0
 
-            While True
-                If Me.BackgroundWorker1.CancellationPending Then
-                    Exit While
-                End If
+                While True
+                    If Me.BackgroundWorker1.CancellationPending Then
+                        Exit While
+                    End If
 
-                sw.Start()
-                Dim buffer As Byte() = New Byte(4095) {}
-                Dim bytesRead As Integer = response.GetResponseStream().Read(buffer, 0, 4096)
-                bytesDownloaded = bytesDownloaded + bytesRead
-                Dim percent As Int16 = CShort((CLng(bytesDownloaded) * 100) / length)
-                Me.Invoke(delg, length, bytesDownloaded, percent)
-                If bytesRead = 0 Then
-                    Exit While
-                End If
-                destination.Write(buffer, 0, bytesRead)
-                sw.Stop()
-                sample = sample + 1
-                If sample >= 5 Then
-                    KBsPerSecond = (20480D / (sw.ElapsedMilliseconds / 1000))
-                    sw.Reset()
-                    sample = 0
-                End If
-            End While
+                    sw.Start()
+                    Dim buffer As Byte() = New Byte(4095) {}
+                    Dim bytesRead As Integer = response.GetResponseStream().Read(buffer, 0, 4096)
+                    bytesDownloaded = bytesDownloaded + bytesRead
+                    Dim percent As Int16 = If(length > 0, CShort((CLng(bytesDownloaded) * 100) / length), 0S)
+                    Me.Invoke(delg, length, bytesDownloaded, percent)
+                    If bytesRead = 0 Then
+                        Exit While
+                    End If
+                    destination.Write(buffer, 0, bytesRead)
+                    sw.Stop()
+                    sample = sample + 1
+                    If sample >= 5 Then
+                        KBsPerSecond = (20480D / (sw.ElapsedMilliseconds / 1000))
+                        sw.Reset()
+                        sample = 0
+                    End If
+                End While
 
-            response.GetResponseStream().Close()
-        End Using
+                response.GetResponseStream().Close()
+            End Using
+        Catch ex As Exception
+            ' A read or write that fails ends like a failed request, without the partial file.
+            IO.File.Delete(Me.downloadFile)
+            MessageBox.Show(StringTable.Lookup(203853970), StringTable.Lookup(203854091), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Dim delg5 As New DownloadCompleteCallback(AddressOf DownloadComplete)
+            Me.Invoke(delg5, True)
+            Return
+        Finally
+            response.Close()
+        End Try
         If Me.BackgroundWorker1.CancellationPending Then
             IO.File.Delete(Me.downloadFile)
             Dim delg4 As New DownloadCompleteCallback(AddressOf DownloadComplete)
@@ -287,6 +301,7 @@ Public Class FrmMain
         Try
             Dim runtimeKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854111), False)
             If Not runtimeKey Is Nothing Then
+                runtimeKey.Close()
                 Return True
             End If
             Return False
@@ -300,6 +315,7 @@ Public Class FrmMain
             Dim tmpKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854278), False)
             If Not tmpKey Is Nothing Then
                 Dim s As String() = tmpKey.GetSubKeyNames()
+                tmpKey.Close()
                 For i As Integer = 0 To s.Length - 1
                     If s(i).Contains(Me.selectedKey) Then
                         Return True
@@ -318,6 +334,7 @@ Public Class FrmMain
             Dim tmpKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854214), False)
             If Not tmpKey Is Nothing Then
                 Dim s As String() = tmpKey.GetSubKeyNames()
+                tmpKey.Close()
                 For i As Integer = 0 To s.Length - 1
                     If s(i).Contains(Me.selectedKey) Then
                         Return True

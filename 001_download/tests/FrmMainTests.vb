@@ -113,6 +113,83 @@ Public Class FrmMainTests
         Assert.Equal("False", app.Value("FrmMain", cancel & ".Enabled"))
     End Sub
 
+    Private ReadOnly released As New Threading.ManualResetEvent(False)
+
+    ''' <summary>
+    ''' Points the recogniser's download at a server of this test, which sends the head and the start
+    ''' of the body, then, once released, the rest and closes; with rest Nothing it resets instead.
+    ''' </summary>
+    Private Sub Serve(head As String, start As String, rest As String)
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim server As New Threading.Thread(
+            Sub()
+                Using client As Net.Sockets.TcpClient = listener.AcceptTcpClient()
+                    Dim stream As Net.Sockets.NetworkStream = client.GetStream()
+                    Dim request As New IO.StreamReader(stream)
+                    Do While request.ReadLine() <> String.Empty
+                    Loop
+                    Send(stream, "HTTP/1.1 200 OK" & vbCrLf & head & vbCrLf & start)
+                    released.WaitOne()
+                    If rest Is Nothing Then client.LingerState = New Net.Sockets.LingerOption(True, 0) Else Send(stream, rest)
+                End Using
+                listener.Stop()
+            End Sub) With {.IsBackground = True}
+        server.Start()
+        ' The file is named by what follows the code's separator, a hidden string, in the URL.
+        app.SetValue("FrmMain", String.Empty, "recUrlA", "http://127.0.0.1:" & CType(listener.LocalEndpoint, Net.IPEndPoint).Port & "/203853978setup")
+    End Sub
+
+    Private Shared Sub Send(stream As IO.Stream, text As String)
+        Dim bytes As Byte() = System.Text.Encoding.ASCII.GetBytes(text)
+        stream.Write(bytes, 0, bytes.Length)
+    End Sub
+
+    <Fact>
+    Public Sub Download_WithoutALength_SavesTheFileAndRunsIt()
+        Install(RuntimeKey)
+        Start()
+        Serve(String.Empty, "setup", String.Empty)
+        released.Set()
+        app.Click("FrmMain", "btnDownload2")
+        Dim file As String = app.Value("FrmMain", "downloadFile")
+        ' The saved file is no program, so the code says that it could not run it.
+        Assert.True(app.WaitValue("MessageBoxForm", "Text", "203854091"))
+        Assert.Equal("setup", IO.File.ReadAllText(file))
+    End Sub
+
+    <Fact>
+    Public Sub Download_ConnectionLost_ReportsTheErrorDropsThePartAndRestoresButtons()
+        Install(RuntimeKey)
+        Start()
+        ' The connection drops inside the body: after its first chunk.
+        Serve("Transfer-Encoding: chunked" & vbCrLf, "4" & vbCrLf & "part" & vbCrLf, Nothing)
+        released.Set()
+        app.Click("FrmMain", "btnDownload2")
+        Dim file As String = app.Value("FrmMain", "downloadFile")
+        Assert.True(app.WaitValue("MessageBoxForm", "Text", "203854091"))
+        Assert.False(IO.File.Exists(file))
+        app.Close("MessageBoxForm")
+        Assert.True(app.WaitValue("MessageBoxForm", "Text", "203854530"))
+        app.Close("MessageBoxForm")
+        Assert.True(app.WaitValue("FrmMain", "btnDownload2.Enabled", "True"))
+    End Sub
+
+    <Fact>
+    Public Sub Download_AnotherButtonWhileOneRuns_LeavesTheRunningDownloadAlone()
+        Install(RuntimeKey)
+        Start()
+        Serve("Content-Length: 10" & vbCrLf, "part", "-setup")
+        app.Click("FrmMain", "btnDownload2")
+        Dim file As String = app.Value("FrmMain", "downloadFile")
+        app.Click("FrmMain", "btnDownload3")
+        Assert.Equal("True", app.Value("FrmMain", "isRecDownload"))
+        Assert.Equal(file, app.Value("FrmMain", "downloadFile"))
+        released.Set()
+        Assert.True(app.WaitValue("MessageBoxForm", "Text", "203854091"))
+        Assert.Equal("part-setup", IO.File.ReadAllText(file))
+    End Sub
+
     <Fact>
     Public Sub Cancel_DuringADownload_AsksTheWorkerToStop()
         Install(RuntimeKey)

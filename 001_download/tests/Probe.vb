@@ -74,7 +74,8 @@ Public Class Probe
     Public Sub SetValue(typeName As String, path As String, member As String, newValue As Object)
         OnForm(typeName, Function(f)
                              Dim target As Object = Eval(f, path)
-                             target.GetType().GetProperty(member, All).SetValue(target, Arg(f, newValue))
+                             Dim p As PropertyInfo = target.GetType().GetProperty(member, All)
+                             If p IsNot Nothing Then p.SetValue(target, Arg(f, newValue)) Else target.GetType().GetField(member, All).SetValue(target, Arg(f, newValue))
                              Return Nothing
                          End Function)
     End Sub

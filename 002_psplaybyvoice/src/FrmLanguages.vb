@@ -7,7 +7,7 @@ Public Class FrmLanguages
     "en-GB", "English (United Kingdom)", "en-US", "English (United States)"}
 
     Private Sub FrmLanguages_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        For IND As Integer = 0 To languageChechRec.Length - 1
+        For IND As Integer = 1 To languageChechRec.Length - 1 Step 2
             ' The combo holds display names; the matching code is one slot earlier. With no match
             ' the stored language is kept, but settings are still saved.
             If LanguageComboBox.Text = languageChechRec(IND) Then

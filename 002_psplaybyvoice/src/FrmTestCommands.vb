@@ -18,9 +18,10 @@ Public Class FrmTestCommands
     Private Sub FrmTestCommands_FormClosing(ByVal sender As Object, _
         ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
-            ' This stops the engine so it no longer raises events into a closing form. Errors are
-            ' swallowed so closing is never blocked.
-            If IsListening Then TestEngine.RecognizeAsyncCancel()
+            ' This stops the engine so it no longer raises events into a closing form, and clears
+            ' the flag so that the end of the cancel starts nothing. Errors are swallowed so closing
+            ' is never blocked.
+            If IsListening Then IsListening = False : TestEngine.RecognizeAsyncCancel()
         Catch ex As Exception
         End Try
     End Sub
@@ -226,10 +227,9 @@ Public Class FrmTestCommands
     End Sub
     Private Sub StartListening()
         LicenseState._errorCount = 210
-        ' Recognition is cancelled before the grammars are reloaded, and the flag is cleared so
-        ' the block at the end starts it again for the new test.
+        ' Recognition is cancelled before the grammars are reloaded. The cancel ends later, so the
+        ' flag stays set and TestEngine_RecognizeCompleted starts it again for the new test.
         If IsListening Then
-            IsListening = False
             TestEngine.RecognizeAsyncCancel()
         End If
 
@@ -402,7 +402,7 @@ Public Class FrmTestCommands
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
             ' Multiple mode keeps listening after each result until RecognizeAsyncCancel, which
-            ' only StartListening and FormClosing call.
+            ' only StartListening and FormClosing call. The first test starts it here.
             If Not IsListening Then
                 IsListening = True
                 Me.TestEngine.SetInputToDefaultAudioDevice()
@@ -415,6 +415,13 @@ Public Class FrmTestCommands
             My.Forms.MessageForm.PictureBox1.Image = System.Drawing.SystemIcons.Exclamation.ToBitmap()
             My.Forms.MessageForm.ShowDialog()
         End Try
+    End Sub
+    Private Sub TestEngine_RecognizeCompleted(ByVal sender As Object, ByVal e As Microsoft.Speech.Recognition.RecognizeCompletedEventArgs) Handles TestEngine.RecognizeCompleted
+        ' A cancelled recognition has ended: a test is still wanted unless the form is closing.
+        If IsListening Then
+            Me.TestEngine.SetInputToDefaultAudioDevice()
+            Me.TestEngine.RecognizeAsync(RecognizeMode.Multiple)
+        End If
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()

@@ -42,13 +42,17 @@ Public Class DialogTests
         Assert.Equal(Setting("MyCode"), app.Value("frmBuy", "TxtCode.Text"))
     End Sub
 
-    <Fact>
-    Public Sub Languages_Choice_IsSavedAndUsedByTheTestWindow()
+    Private Sub OpenLanguages()
         StartToRegistration()
         app.Click("frmRegister", "BtnTry")
         Assert.True(app.WaitForm("FrmMain"))
         app.Click("FrmMain", "BtnLanguages")
         Assert.True(app.WaitForm("FrmLanguages"))
+    End Sub
+
+    <Fact>
+    Public Sub Languages_Choice_IsSavedAndUsedByTheTestWindow()
+        OpenLanguages()
         Assert.Equal("2", app.Value("FrmLanguages", "LanguageComboBox.Items.Count"))
         Assert.Equal("Español (España)", app.Value("FrmLanguages", "LanguageComboBox.Text"))
         app.SetValue("FrmLanguages", "LanguageComboBox", "Text", "English (United States)")
@@ -66,6 +70,18 @@ Public Class DialogTests
         Assert.True(Probe.Poll(Function() app.Spoken().Contains("apostar")))
     End Sub
 
+    <Theory>
+    <InlineData("es-ES")>
+    <InlineData("en-US")>
+    Public Sub Languages_TypedCode_ClosesAndKeepsTheSavedLanguage(typed As String)
+        OpenLanguages()
+        app.SetValue("FrmLanguages", "LanguageComboBox", "Text", typed)
+        app.Click("FrmLanguages", "ConfirmButton")
+        Assert.True(app.WaitValue("FrmMain", "CanFocus", "True"))
+        Assert.Equal("es-ES", Setting("RecLang"))
+        Assert.Equal("esES", app.StaticValue(License, "_stateText"))
+    End Sub
+
     <Fact>
     Public Sub TestWindow_ListensForTheSelectedCommand()
         OpenTestWindow("BtnTry")
@@ -79,6 +95,12 @@ Public Class DialogTests
         Hear("subir", "Reconocido: subir con 1.00", correct:="1", attempts:="2")
         Hear("todo xyz", "Rechazado (0.50:todo adentro)", correct:="1", attempts:="3")
         Hear("blah", "Datos inválidos", correct:="1", attempts:="4")
+
+        ' Another test button while listening: the counters restart and the new command is heard.
+        ' (Reading a value lets the engine's posted cancel complete before the next line.)
+        SelectCommand(4)
+        Assert.Equal("-", app.Value("FrmTestCommands", "lblB1Tot.Text"))
+        Hear("subir", "Reconocido: subir con 1.00", correct:="1", attempts:="1")
     End Sub
 
     <Fact>

@@ -80,15 +80,21 @@ Namespace Microsoft.Speech.Recognition
         End Sub
     End Class
 
+    Public Class RecognizeCompletedEventArgs
+        Inherits EventArgs
+    End Class
+
     Public Class SpeechRecognitionEngine
         Private Shared ReadOnly Listening As New List(Of SpeechRecognitionEngine)
         Private Shared reader As Thread
         Private ReadOnly grammars As New List(Of Grammar)
         Private context As SynchronizationContext
+        Private recognizing As Boolean
 
         Public Event SpeechDetected As EventHandler(Of SpeechDetectedEventArgs)
         Public Event SpeechRecognized As EventHandler(Of SpeechRecognizedEventArgs)
         Public Event SpeechRecognitionRejected As EventHandler(Of SpeechRecognitionRejectedEventArgs)
+        Public Event RecognizeCompleted As EventHandler(Of RecognizeCompletedEventArgs)
 
         Public Shared Function InstalledRecognizers() As ReadOnlyCollection(Of RecognizerInfo)
             Return New ReadOnlyCollection(Of RecognizerInfo)({New RecognizerInfo(New CultureInfo("es-ES")), New RecognizerInfo(New CultureInfo("en-US"))})
@@ -112,8 +118,10 @@ Namespace Microsoft.Speech.Recognition
         End Sub
 
         ' Lines read from standard input are handed, on the caller's SynchronizationContext, to the
-        ' engines that are listening.
+        ' engines that are listening. An engine recognizes until its cancel has completed.
         Public Sub RecognizeAsync(mode As RecognizeMode)
+            If recognizing Then Throw New InvalidOperationException("Cannot perform this operation while the recognizer is doing recognition.")
+            recognizing = True
             context = If(SynchronizationContext.Current, New SynchronizationContext())
             SyncLock Listening
                 If Not Listening.Contains(Me) Then Listening.Add(Me)
@@ -124,10 +132,16 @@ Namespace Microsoft.Speech.Recognition
             End SyncLock
         End Sub
 
+        ' The engine stops hearing at once; the cancel completes later, on the caller's context,
+        ' with RecognizeCompleted.
         Public Sub RecognizeAsyncCancel()
             SyncLock Listening
-                Listening.Remove(Me)
+                If Not Listening.Remove(Me) Then Return
             End SyncLock
+            context.Post(Sub()
+                             recognizing = False
+                             RaiseEvent RecognizeCompleted(Me, New RecognizeCompletedEventArgs())
+                         End Sub, Nothing)
         End Sub
 
         Private Shared Sub ReadInput()

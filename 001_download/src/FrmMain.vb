@@ -24,7 +24,7 @@ Public Class FrmMain
             End If
         Catch ex As Exception
             Me.Visible = False
-            Dim msg As String = StringTable.Lookup(203857133) & ex.Message.ToString & StringTable.Lookup(203857053)
+            Dim msg As String = StringTable.Lookup(203857133) & ex.Message & StringTable.Lookup(203857053)
             MessageBox.Show(msg, StringTable.Lookup(203857073), MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
         End Try
     End Sub
@@ -224,8 +224,7 @@ Public Class FrmMain
             response = request.GetResponse()
         Catch ex As Exception
             MessageBox.Show(StringTable.Lookup(203853970), StringTable.Lookup(203854091), MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim delg2 As New DownloadCompleteCallback(AddressOf DownloadComplete)
-            Me.Invoke(delg2, True)
+            Me.Invoke(New DownloadCompleteCallback(AddressOf DownloadComplete), True)
             Return
         End Try
         Dim length As Long = response.ContentLength
@@ -234,7 +233,7 @@ Public Class FrmMain
 
         Try
             Using destination As New IO.FileStream(Me.downloadFile, IO.FileMode.Create)
-                Dim bytesDownloaded As Integer = Nothing
+                Dim bytesDownloaded As Integer = 0
                 Dim sw As New Stopwatch
                 Dim KBsPerSecond As Double = -1
                 Dim sample As Integer = 0
@@ -269,19 +268,16 @@ Public Class FrmMain
             ' A read or write that fails ends like a failed request, without the partial file.
             IO.File.Delete(Me.downloadFile)
             MessageBox.Show(StringTable.Lookup(203853970), StringTable.Lookup(203854091), MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Dim delg5 As New DownloadCompleteCallback(AddressOf DownloadComplete)
-            Me.Invoke(delg5, True)
+            Me.Invoke(New DownloadCompleteCallback(AddressOf DownloadComplete), True)
             Return
         Finally
             response.Close()
         End Try
         If Me.BackgroundWorker1.CancellationPending Then
             IO.File.Delete(Me.downloadFile)
-            Dim delg4 As New DownloadCompleteCallback(AddressOf DownloadComplete)
-            Me.Invoke(delg4, True)
+            Me.Invoke(New DownloadCompleteCallback(AddressOf DownloadComplete), True)
         Else
-            Dim delg3 As New DownloadCompleteCallback(AddressOf DownloadComplete)
-            Me.Invoke(delg3, False)
+            Me.Invoke(New DownloadCompleteCallback(AddressOf DownloadComplete), False)
         End If
     End Sub
 
@@ -312,12 +308,12 @@ Public Class FrmMain
 
     Private Function IsRecInstalled() As Boolean
         Try
-            Dim tmpKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854278), False)
-            If Not tmpKey Is Nothing Then
-                Dim s As String() = tmpKey.GetSubKeyNames()
-                tmpKey.Close()
-                For i As Integer = 0 To s.Length - 1
-                    If s(i).Contains(Me.selectedKey) Then
+            Dim recKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854278), False)
+            If Not recKey Is Nothing Then
+                Dim subKeyNames As String() = recKey.GetSubKeyNames()
+                recKey.Close()
+                For i As Integer = 0 To subKeyNames.Length - 1
+                    If subKeyNames(i).Contains(Me.selectedKey) Then
                         Return True
                     End If
                 Next
@@ -331,12 +327,12 @@ Public Class FrmMain
 
     Private Function IsSyntInstalled() As Boolean
         Try
-            Dim tmpKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854214), False)
-            If Not tmpKey Is Nothing Then
-                Dim s As String() = tmpKey.GetSubKeyNames()
-                tmpKey.Close()
-                For i As Integer = 0 To s.Length - 1
-                    If s(i).Contains(Me.selectedKey) Then
+            Dim syntKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(StringTable.Lookup(203854214), False)
+            If Not syntKey Is Nothing Then
+                Dim subKeyNames As String() = syntKey.GetSubKeyNames()
+                syntKey.Close()
+                For i As Integer = 0 To subKeyNames.Length - 1
+                    If subKeyNames(i).Contains(Me.selectedKey) Then
                         Return True
                     End If
                 Next

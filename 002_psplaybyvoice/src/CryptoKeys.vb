@@ -53,6 +53,6 @@ Module CryptoKeys
     End Function
 
     Public Function Command(ByVal id As Integer) As String
-        Return SharedState.GetLId(id)(0)
+        Return SharedState.GetVocalCommands(id)(0)
     End Function
 End Module

@@ -14,8 +14,8 @@ Public Class FrmMain
         Next
         For Each line As String In IO.File.ReadAllLines(IO.Path.Combine(My.Application.Info.DirectoryPath, "Commands.txt"))
             Dim r As DataRow = commandTable.Rows.Add(line.Split(ControlChars.Tab))
-            SharedState._numbers.Add(CInt(r.Item(0)))
-            SharedState._names.Add(r.Item(7).ToString)
+            SharedState._commandIds.Add(CInt(r.Item(0)))
+            SharedState._commandNames.Add(r.Item(7).ToString)
         Next
         BtnRegister_Click(Me, e)
     End Sub

@@ -241,7 +241,7 @@ Public Class FrmTestCommands
             TestEngine.UnloadAllGrammars()
             ' Each grammar holds the phrases returned for one id and is named with that id. The
             ' recognized and rejected handlers depend on that name.
-            Dim KeywordList = New Choices(SharedState.GetLId("21"))
+            Dim KeywordList = New Choices(SharedState.GetVocalCommands("21"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -249,7 +249,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("59"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("59"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -257,7 +257,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("02"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("02"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -265,7 +265,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("03"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("03"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -273,7 +273,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("14"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("14"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -281,7 +281,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("13"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("13"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -289,7 +289,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("17"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("17"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -297,7 +297,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("15"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("15"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -305,7 +305,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("18"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("18"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -313,7 +313,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("16"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("16"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -321,7 +321,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("19"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("19"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -329,7 +329,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("26"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("26"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -337,7 +337,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("20"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("20"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -345,7 +345,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("27"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("27"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -353,7 +353,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("25"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("25"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -361,7 +361,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("28"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("28"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -369,7 +369,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("22"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("22"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -377,7 +377,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("24"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("24"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -385,7 +385,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("23"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("23"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)
@@ -393,7 +393,7 @@ Public Class FrmTestCommands
             Me.kGrammar.Enabled = True
             Me.TestEngine.LoadGrammar(Me.kGrammar)
 
-            KeywordList = New Choices(SharedState.GetLId("30"))
+            KeywordList = New Choices(SharedState.GetVocalCommands("30"))
             Me.kGrammarBuilder = New GrammarBuilder
             Me.kGrammarBuilder.Append(KeywordList)
             Me.kGrammar = New Grammar(Me.kGrammarBuilder)

@@ -1,9 +1,9 @@
 Module SharedState
     Private ReadOnly _labels As String() = {String.Empty, StringDecoder.fh(1865487464), StringDecoder.fh(1865487773), StringDecoder.fh(1865487758), StringDecoder.fh(1865487797), StringDecoder.fh(1865487780), StringDecoder.fh(1865487825)}
-    Public _names As New List(Of String)
+    Public _commandNames As New List(Of String)
     Public _statusText As String
     Public _lastUpdate As Date
-    Public _numbers As New List(Of Integer)
+    Public _commandIds As New List(Of Integer)
     Public _unsignedValues As New List(Of UInteger)
     Public _items As New List(Of String)
     Public _isEnabled As Boolean
@@ -32,10 +32,10 @@ Module SharedState
     ''' <summary>
     ''' The vocal commands of the command id, e.g. "02" or "2".
     ''' </summary>
-    Public Function GetLId(ByVal id As String) As String()
+    Public Function GetVocalCommands(ByVal id As String) As String()
         Dim found As New List(Of String)
-        For IND As Integer = 0 To _numbers.Count - 1
-            If _numbers(IND) = CInt(id) Then found.Add(_names(IND))
+        For IND As Integer = 0 To _commandIds.Count - 1
+            If _commandIds(IND) = CInt(id) Then found.Add(_commandNames(IND))
         Next
         Return found.ToArray
     End Function

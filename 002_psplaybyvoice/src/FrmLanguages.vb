@@ -3,15 +3,15 @@ Public Class FrmLanguages
     ''' <summary>
     ''' Pairs: each culture code is followed by its display name, so codes sit at even indexes.
     ''' </summary>
-    Private ReadOnly languageChechRec() As String = {"es-ES", "Español (España)", "es-MX", "Español (México)",
+    Private ReadOnly languageCheckRec() As String = {"es-ES", "Español (España)", "es-MX", "Español (México)",
     "en-GB", "English (United Kingdom)", "en-US", "English (United States)"}
 
     Private Sub FrmLanguages_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        For IND As Integer = 1 To languageChechRec.Length - 1 Step 2
+        For IND As Integer = 1 To languageCheckRec.Length - 1 Step 2
             ' The combo holds display names; the matching code is one slot earlier. With no match
             ' the stored language is kept, but settings are still saved.
-            If LanguageComboBox.Text = languageChechRec(IND) Then
-                LicenseState.SelectedLanguage = languageChechRec(IND - 1)
+            If LanguageComboBox.Text = languageCheckRec(IND) Then
+                LicenseState.SelectedLanguage = languageCheckRec(IND - 1)
                 SettingsAccess.GetSettings().RecLang = LicenseState.SelectedLanguage
             End If
         Next
@@ -25,11 +25,11 @@ Public Class FrmLanguages
         ' Only recognisers whose code is listed above appear; the saved language preselects its
         ' name.
         For Each lang As String In LicenseState.AvailableLanguages
-            For IND As Integer = 0 To languageChechRec.Length - 1
-                If languageChechRec(IND) = lang Then
-                    LanguageComboBox.Items.Add(languageChechRec(IND + 1))
-                    If languageChechRec(IND) = SettingsAccess.GetSettings().RecLang Then
-                        LanguageComboBox.Text = languageChechRec(IND + 1)
+            For IND As Integer = 0 To languageCheckRec.Length - 1
+                If languageCheckRec(IND) = lang Then
+                    LanguageComboBox.Items.Add(languageCheckRec(IND + 1))
+                    If languageCheckRec(IND) = SettingsAccess.GetSettings().RecLang Then
+                        LanguageComboBox.Text = languageCheckRec(IND + 1)
                     End If
                 End If
             Next
@@ -37,12 +37,12 @@ Public Class FrmLanguages
         ConfirmButton.Select()
     End Sub
 
-    Private Sub btnConfirm_Click(sender As System.Object, e As System.EventArgs) Handles ConfirmButton.Click
+    Private Sub ConfirmButton_Click(sender As System.Object, e As System.EventArgs) Handles ConfirmButton.Click
         Me.Close()
     End Sub
 
 
-    Private Sub cmbLanguages_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles LanguageComboBox.SelectedIndexChanged
+    Private Sub LanguageComboBox_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles LanguageComboBox.SelectedIndexChanged
         ConfirmButton.Select()
     End Sub
 

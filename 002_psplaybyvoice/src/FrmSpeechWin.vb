@@ -1,5 +1,5 @@
 Public Class FrmSpeechWin
-    Dim MouseDownFlage As Boolean
+    Dim MouseDownFlag As Boolean
     Dim MouseXPos As Integer
     Dim MouseYPos As Integer
 
@@ -22,13 +22,13 @@ Public Class FrmSpeechWin
     End Sub
 
     Private Sub FrmSpeechWin_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblWord.MouseDown
-        MouseDownFlage = True
+        MouseDownFlag = True
         MouseXPos = e.X
         MouseYPos = e.Y
     End Sub
 
     Private Sub FrmSpeechWin_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblWord.MouseMove
-        If MouseDownFlage = True Then
+        If MouseDownFlag = True Then
             ' e.X is relative to the label, which moves with the form, so the offset from the
             ' press point is the drag distance: pressed at X 10, now at 15, the form shifts 5
             ' right.
@@ -37,6 +37,6 @@ Public Class FrmSpeechWin
         End If
     End Sub
     Private Sub FrmSpeechWin_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblWord.MouseUp
-        MouseDownFlage = False
+        MouseDownFlag = False
     End Sub
 End Class

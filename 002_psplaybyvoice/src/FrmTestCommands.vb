@@ -5,7 +5,7 @@ Imports Microsoft.Speech.Synthesis
 
 Public Class FrmTestCommands
 
-    Dim CorrectHits As Integer, FalseHits As Integer, txtHit As String
+    Dim CorrectHits As Integer, TotalHits As Integer, txtHit As String
     Dim CurSpeechLCID As String, CurSpeechVoice As String
     Dim IsListening As Boolean
     Dim dtCopy As DataTable
@@ -32,18 +32,16 @@ Public Class FrmTestCommands
         Me.Action.SortMode = DataGridViewColumnSortMode.NotSortable
         Me.Hotkeys.SortMode = DataGridViewColumnSortMode.NotSortable
         Me.VocalCommand.SortMode = DataGridViewColumnSortMode.NotSortable
-        ' Index 3 is the Set_ button column, which the designer leaves sortable. Sorting is turned
-        ' off here so row order matches the table.
-        Me.DGV.Columns.Item(3).SortMode = DataGridViewColumnSortMode.NotSortable
+        ' The designer leaves the Set_ button column sortable. Sorting is turned off here so row
+        ' order matches the table.
+        Me.Set_.SortMode = DataGridViewColumnSortMode.NotSortable
 
         Me.DGV.Rows.Clear()
-        Using dv As DataView = New DataView(dtCopy)
-            For Each r As DataRow In dtCopy.Rows
-                ' Source columns 5, 6 and 7 fill Action, Hot Keys and Vocal Command, and column 2
-                ' fills Use Command. The button column starts as ">>Probar".
-                Me.DGV.Rows.Add(r.Item(5).ToString, r.Item(6).ToString, r.Item(7).ToString, ">>Probar", r.Item(2).ToString)
-            Next
-        End Using
+        For Each r As DataRow In dtCopy.Rows
+            ' Source columns 5, 6 and 7 fill Action, Hot Keys and Vocal Command, and column 2
+            ' fills Use Command. The button column starts as ">>Probar".
+            Me.DGV.Rows.Add(r.Item(5).ToString, r.Item(6).ToString, r.Item(7).ToString, ">>Probar", r.Item(2).ToString)
+        Next
 
         LicenseState._errorCount = 202
         If CupE <> LicenseState._executableLength Then LicenseState.BailOut("102") : Exit Sub
@@ -142,7 +140,7 @@ Public Class FrmTestCommands
             Me.pnlRecognized.Left = Me.lblToRecon.Right - 2
             ' Counters restart for each command tested.
             CorrectHits = 0
-            FalseHits = 0
+            TotalHits = 0
             Me.lblB1Num.Text = "-"
             Me.lblB1Tot.Text = "-"
             StartListening()
@@ -151,27 +149,27 @@ Public Class FrmTestCommands
     End Sub
 
     Private Sub PictureBox0_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox0.Click
-        Dim er As New SpeechSynthesizer
+        Dim synthesizer As New SpeechSynthesizer
         Try
-            er.SelectVoice(CurSpeechVoice)
-            er.SetOutputToDefaultAudioDevice()
+            synthesizer.SelectVoice(CurSpeechVoice)
+            synthesizer.SetOutputToDefaultAudioDevice()
             ' Rate runs from -10 to 10, so -1 is slightly slower than the default.
-            er.Rate = -1
+            synthesizer.Rate = -1
             ' Speak is synchronous and blocks the UI until it finishes. If the voice is not
             ' installed, SelectVoice throws and nothing is spoken, without any message.
-            er.Speak(Me.DGV.Rows(Me.DGV.CurrentCell.RowIndex).Cells(2).Value.ToString)
+            synthesizer.Speak(Me.DGV.Rows(Me.DGV.CurrentCell.RowIndex).Cells(2).Value.ToString)
         Catch ex As Exception
         Finally
-            er.Dispose()
+            synthesizer.Dispose()
         End Try
     End Sub
     Private Sub TestEngine_SpeechDetected(ByVal sender As Object, _
        ByVal e As Microsoft.Speech.Recognition.SpeechDetectedEventArgs) Handles TestEngine.SpeechDetected
         Try
-            ' FalseHits counts every detection, right or wrong, so lblB1Tot is the number of
+            ' TotalHits counts every detection, right or wrong, so lblB1Tot is the number of
             ' attempts and lblB1Num the correct ones among them, e.g. 3 of 5.
-            FalseHits += 1
-            Me.lblB1Tot.Text = FalseHits.ToString(CultureInfo.CurrentCulture)
+            TotalHits += 1
+            Me.lblB1Tot.Text = TotalHits.ToString(CultureInfo.CurrentCulture)
             Me.LblText.Text = "Detectado"
         Catch ex As Exception
             Me.LblText.Text = "Error: " & ex.Message
@@ -411,7 +409,7 @@ Public Class FrmTestCommands
         Catch ex As Exception
             ' Any failure while loading grammars or opening the audio input is shown in the shared
             ' message dialog, and the test stays without recognition.
-            My.Forms.MessageForm.Label1.Text = "Ocurrió un error:" & ex.Message.ToString
+            My.Forms.MessageForm.Label1.Text = "Ocurrió un error:" & ex.Message
             My.Forms.MessageForm.PictureBox1.Image = System.Drawing.SystemIcons.Exclamation.ToBitmap()
             My.Forms.MessageForm.ShowDialog()
         End Try
@@ -423,12 +421,11 @@ Public Class FrmTestCommands
             Me.TestEngine.RecognizeAsync(RecognizeMode.Multiple)
         End If
     End Sub
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
     Private Sub chkShowTest_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkShowTest.CheckedChanged
-        Dim setS As Boolean = Me.chkShowTest.Checked
-        If Not setS Then
+        If Not Me.chkShowTest.Checked Then
             ' Unchecking closes the shared speech window. The choice is saved on every change.
             My.Forms.FrmSpeechWin.Close()
             SettingsAccess.GetSettings().ShowSpeechWin = False

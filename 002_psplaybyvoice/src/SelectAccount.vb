@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class SelectAccount
 
-    Friend Sub GetUsername(found As String, saved As String)
+    Friend Sub SetUsernames(found As String, saved As String)
         LblQuestion.Text = "Preferences.ini belongs to " & found & ", but this program is set up for " & saved & ". Continue as " & found & "?"
     End Sub
 End Class

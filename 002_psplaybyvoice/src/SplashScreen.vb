@@ -120,7 +120,7 @@ Public Class SplashScreen
                     ' cleared, so startup goes on through the no-password path.
                     If (My.Settings.Username <> String.Empty) AndAlso (thisUsername <> My.Settings.Username) Then
                         'Read user preferences from other profile
-                        SelectAccount.GetUsername(thisUsername, My.Settings.Username)
+                        SelectAccount.SetUsernames(thisUsername, My.Settings.Username)
                         If SelectAccount.ShowDialog <> Windows.Forms.DialogResult.OK Then
                             DialogResult = Windows.Forms.DialogResult.Cancel
                             Me.Close()
